@@ -139,7 +139,8 @@ namespace Bunifu.DataViz.WinForms
 
                 string js = $@"{{
                                 backgroundColor: 'rgb({this.BackColor.R}, {this.BackColor.G},{this.BackColor.B})',
-                                animationEnabled: {_animationEnabled.ToString().ToLower()},";
+                                animationEnabled: {_animationEnabled.ToString().ToLower()},
+                                theme: '{__theme}',";
                         if(colorSet.Count>0)
                 {
                     // The name is emitted only when colorSet has entries. The colours themselves
