@@ -112,7 +112,7 @@ Public Class CTUpdate
 
         '檢查資料庫連結
         Dim CT_App_Path As String = Application.StartupPath & "\CTsystemUpPath.txt"
-        Dim ssqlapp As String = "https://updates.example/api/data_import/get_last_app"
+        Dim ssqlapp As String = System.Configuration.ConfigurationManager.AppSettings("get_last_app")
         Dim wcApp = New WebClient()
         wcApp.DownloadFile(ssqlapp, CT_App_Path)
         Dim CT_App As String = My.Computer.FileSystem.ReadAllText(CT_App_Path)
