@@ -30,5 +30,5 @@ else
     MONO_IOMAP=all xvfb-run -a mono "$run/CTsystemUpdate.exe"
 fi
 sleep 1
-echo "UpdateControl.txt: $(cat "$run/UpdateControl.txt")"
+echo "UpdateControl.txt: $(sed "s/^\xEF\xBB\xBF//" "$run/UpdateControl.txt")"
 cat "$run/iStrategy.log" 2>/dev/null || echo "iStrategy.exe did not start"

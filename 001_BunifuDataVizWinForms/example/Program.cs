@@ -1,5 +1,6 @@
 using System;
 using System.Drawing;
+using System.IO;
 using System.Windows.Forms;
 using Bunifu.DataViz.WinForms;
 
@@ -31,7 +32,9 @@ static class Program
             canvas.addData(columns);
             canvas.addData(line);
             string page = chart.Render(canvas);
-            Console.WriteLine("Rendered a page of " + page.Length + " characters.");
+            // The stand-in browser engine draws nothing: the page is saved to be opened in a browser.
+            File.WriteAllText("chart.html", page);
+            Console.WriteLine("Rendered the chart page into " + Path.GetFullPath("chart.html"));
         };
         chart.RenderComplete += (sender, e) => Console.WriteLine("RenderComplete");
         Application.Run(form);
