@@ -95,7 +95,7 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub StatusOtherThanGEndsAtOnceAndDownloadsNothing()
-        Dim updater As Process = RunUpdater("1", 8)
+        Dim updater As Process = RunUpdater("1", 10)
 
         Assert.True(updater.HasExited)
         Assert.False(File.Exists(Path.Combine(Folder, "iStrategy.exe")))
