@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Runtime.InteropServices;
 using System.Runtime.CompilerServices;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
 
 namespace StrategyMaster {
@@ -43,7 +44,7 @@ namespace StrategyMaster {
 
         public static object BytesToStructCLR(byte[] bytes) {
             try {
-                BinaryFormatter serializer = new BinaryFormatter();
+                BinaryFormatter serializer = new BinaryFormatter { Binder = new StructBinder() };
                 MemoryStream sczz = new MemoryStream(bytes);
                 return serializer.Deserialize(sczz);
             } catch (Exception) {
@@ -66,6 +67,19 @@ namespace StrategyMaster {
                 Marshal.FreeHGlobal(buffer);
             }
 
+        }
+
+        /// <summary>
+        /// 只還原本程式庫的結構與列舉，不依收到的位元組建立其他型別
+        /// </summary>
+        sealed class StructBinder : SerializationBinder {
+            public override Type BindToType(string assemblyName, string typeName) {
+                Type type = typeof(SocketLib).Assembly.GetType(typeName);
+                if (type == null || !type.IsValueType) {
+                    throw new SerializationException("not a struct of StrategyMaster: " + typeName);
+                }
+                return type;
+            }
         }
     }
 

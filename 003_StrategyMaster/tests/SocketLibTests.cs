@@ -1,5 +1,8 @@
 using System;
+using System.Collections;
+using System.IO;
 using System.Runtime.InteropServices;
+using System.Runtime.Serialization.Formatters.Binary;
 using StrategyMaster;
 using Xunit;
 
@@ -55,7 +58,7 @@ public class SocketLibTests {
     }
 
     [Fact]
-    public void ClrRoundTripAndNonSerializedBytes() {
+    public void ClrRoundTripAndForeignBytes() {
         SPFSTRUCT pf = new SPFSTRUCT { BalanceDate = "2026-12-18", NetProfit = 12.5, StrategyId = 9 };
         byte[] bytes = SocketLib.StructToBytesCLR(pf);
         SPFSTRUCT got = (SPFSTRUCT)SocketLib.BytesToStructCLR(bytes);
@@ -64,5 +67,10 @@ public class SocketLibTests {
         Assert.Equal(9, got.StrategyId);
 
         Assert.Null(SocketLib.BytesToStructCLR(new byte[] { 1, 2, 3, 4 }));
+
+        // Bytes that name a type other than the library's structs are not turned into it.
+        MemoryStream other = new MemoryStream();
+        new BinaryFormatter().Serialize(other, new ArrayList { 1 });
+        Assert.Null(SocketLib.BytesToStructCLR(other.ToArray()));
     }
 }
