@@ -23,7 +23,7 @@ namespace Bunifu.DataViz.WinForms
         /// </summary>
         public void addLabely(string label, object y)
         {
-            _points.Add($"{{label: '{label}', y: {Convert.ToString(y, CultureInfo.InvariantCulture)}}}");
+            _points.Add($"{{label: '{VelriNor.toJSON_Text(label)}', y: {Convert.ToString(y, CultureInfo.InvariantCulture)}}}");
         }
 
         /// <summary>

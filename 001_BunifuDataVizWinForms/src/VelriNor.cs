@@ -4,6 +4,7 @@ using System.Windows.Forms;
 using System.Drawing;
 using System.Drawing.Text;
 using System.Diagnostics;
+using System.Globalization;
 
 
 
@@ -152,32 +153,34 @@ namespace Bunifu.DataViz.WinForms
 				                    }},
                                 axisY:{{
                                         lineColor:  'rgb({AxisLineColor.R}, {AxisLineColor.G},{AxisLineColor.B})',
-                                        gridThickness: {_AxisYGridThickness},
+                                        gridThickness: {_AxisYGridThickness.ToString(CultureInfo.InvariantCulture)},
                                         gridColor: 'rgb({ _AxisYGridColor.R}, { _AxisYGridColor.G},{ _AxisYGridColor.B})',
                                         labelFontColor: 'rgb({ _AxisYFontColor.R}, { _AxisYFontColor.G},{ _AxisYFontColor.B})'
                                       }},
                                 axisX:{{                                     
                                         lineColor:  'rgb({AxisLineColor.R}, {AxisLineColor.G},{AxisLineColor.B})',
-                                        gridThickness: {_AxisXGridThickness},
+                                        gridThickness: {_AxisXGridThickness.ToString(CultureInfo.InvariantCulture)},
                                         gridColor: 'rgb({_AxisXGridColor.R}, {_AxisXGridColor.G},{_AxisXGridColor.B})',
                                         labelFontColor:  'rgb({ _AxisXFontColor.R}, { _AxisXFontColor.G},{ _AxisXFontColor.B})'
                                }}
                                    ,
 				                    data: {{data}}
 			                    }}";
-                js = js.Replace("{ttl}", Title);
+                js = js.Replace("{ttl}", toJSON_Text(Title));
                 js = js.Replace("{data}", data.getData());
-                // Runs after the title and data are inserted, so any single quotes in Title or in
-                // getData() output also become double quotes.
+                // Runs after the title and data are inserted. Their own quotes were escaped by
+                // toJSON_Text, so only the quotes of the script itself become double quotes.
                 js = js.Replace("'", "\"");
                 string html = Properties.Resources.bunifujs.ToString().Replace("{chart}", js);
                 html = html.Replace("{bg}", colorToHex(BackColor));
                 html = html.Replace("{h}", Height.ToString());
                 html = html.Replace("{colorset}", getColorSet());
                 // The document loads asynchronously. Completion is reported through
-                // webBrowser1_DocumentCompleted, not on return.
+                // webBrowser1_DocumentCompleted, not on return. Before the first load there may be
+                // no Document yet; the page's body carries the background colour.
                 webBrowser1.DocumentText = html;
-                webBrowser1.Document.BackColor = BackColor;
+                if (webBrowser1.Document != null)
+                    webBrowser1.Document.BackColor = BackColor;
                 return html;
 
             }
@@ -215,15 +218,15 @@ namespace Bunifu.DataViz.WinForms
 
 
         /// <summary>
-        /// Elements are joined by their ToString() with no quoting, so {1, 2} gives "[1,\n2]".
-        /// Strings must already be JSON text. An empty array gives "[]".
+        /// Elements are joined as invariant-culture text with no quoting, so {1, 2.5} gives
+        /// "[1,\n2.5]". Strings must already be JSON text. An empty array gives "[]".
         /// </summary>
         public static string toJSON_Array(object[] data)
         {
             string ret = "[";
             for(int i=0; i<data.Length;i++)
             {
-                ret += data[i];
+                ret += Convert.ToString(data[i], CultureInfo.InvariantCulture);
                 if (i < data.Length - 1)
                 {
                     ret += ",\n";
@@ -251,6 +254,15 @@ namespace Bunifu.DataViz.WinForms
 
             ret += "]";
             return ret;
+        }
+
+        /// <summary>
+        /// Text for inside a quoted string of the chart script: backslashes and double quotes are
+        /// escaped, and single quotes are written \u0027 so that Render's turn of ' into " leaves them.
+        /// </summary>
+        internal static string toJSON_Text(string text)
+        {
+            return (text ?? "").Replace("\\", "\\\\").Replace("\"", "\\\"").Replace("'", "\\u0027");
         }
 
         /// <summary>

@@ -1,6 +1,9 @@
+using System;
 using System.Collections.Generic;
 using System.Drawing;
+using System.Globalization;
 using System.Linq;
+using System.Threading;
 using System.Windows.Forms;
 using Bunifu.DataViz.WinForms;
 using Xunit;
@@ -83,6 +86,50 @@ public class VelriNorTests
         chart.AxisXGridThickness = 4;
         Assert.Contains("gridThickness: 4", ShownPage(chart));
         Assert.Contains("{type: \"column\"", ShownPage(chart));
+    }
+
+    [Fact]
+    public void QuotesAndDecimalCommasStayValidScript()
+    {
+        CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+        Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
+        try
+        {
+            VelriNor chart = new VelriNor { Title = "Bob's \"best\"", AxisYGridThickness = 1.5m };
+            DataPoint range = new DataPoint(VelriNor._type.Bunifu_rangeColumn);
+            range.addLabely("O'Neil", VelriNor.toJSON_Array(new object[] { 2.5, 8 }));
+            Canvas canvas = new Canvas();
+            canvas.addData(range);
+
+            string page = chart.Render(canvas);
+
+            Assert.Contains("text: \"Bob\\u0027s \\\"best\\\"\"", page);
+            Assert.Contains("gridThickness: 1.5,", page);
+            Assert.Contains("{label: \"O\\u0027Neil\", y: [2.5,\n8]}", page);
+        }
+        finally
+        {
+            Thread.CurrentThread.CurrentCulture = culture;
+        }
+    }
+
+    [Fact]
+    public void FirstRenderWithoutADocumentYetGivesThePage()
+    {
+        // Mono's own engine, unlike the stand-in, has no Document before its first load.
+        string engine = Environment.GetEnvironmentVariable("MONO_BROWSER_ENGINE");
+        Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", "mozilla");
+        VelriNor chart;
+        try
+        {
+            chart = new VelriNor();
+        }
+        finally
+        {
+            Environment.SetEnvironmentVariable("MONO_BROWSER_ENGINE", engine);
+        }
+
+        Assert.Contains("{type: \"column\"", chart.Render(TwoSeries()));
     }
 
     [Fact]
