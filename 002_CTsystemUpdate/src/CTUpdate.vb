@@ -81,9 +81,7 @@ Public Class CTUpdate
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         On Error Resume Next
         Dim BodyPositionSize As Int16 = 0
-        Nowbyte += 4
-
-        Getbyte = 100
+        Nowbyte = FileLen(Dir & "\iStrategy.exe") '已下載的長度
 
         BodyPositionSize = Format((Nowbyte / Getbyte * 100), 0)
         If BodyPositionSize > 100 Then
@@ -94,9 +92,8 @@ Public Class CTUpdate
                 CircleProgressbar1.Value = BodyPositionSize
             End If
         End If
-        If BodyPositionSize > 98 Then
-            Dim ReadUpLading As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
-
+        Dim ReadUpLading As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
+        If ReadUpLading = "1" Then '下載結束後才啟動
             Timer1.Stop()
             Process.Start(Dir & "\iStrategy.exe")
             Me.Close()
@@ -123,8 +120,8 @@ Public Class CTUpdate
         Dim wc = New WebClient()
         wc.DownloadFile(Dopload_to_url, Doplaod_to_file)
 
-        '如果有備份欄位的話將其刪除
-        If My.Computer.FileSystem.FileExists(Dir & "\CTBackup\iStrategy.exe") Then
+        '如果有備份欄位的話將其刪除（下載失敗時保留）
+        If Err.Number = 0 AndAlso My.Computer.FileSystem.FileExists(Dir & "\CTBackup\iStrategy.exe") Then
             Kill(Dir & "\CTBackup\iStrategy.exe")
         End If
         My.Computer.FileSystem.WriteAllText(Dir & "\UpdateControl.txt", "1", False)

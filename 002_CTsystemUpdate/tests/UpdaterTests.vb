@@ -55,8 +55,9 @@ Public Class UpdaterTests
     End Function
 
     ' Runs the updater as its own process in Folder, against the stand-in server serving the
-    ' stand-in iStrategy.exe.
-    Private Function RunUpdater(status As String, seconds As Integer) As Process
+    ' stand-in iStrategy.exe. With holdSeconds the server is stopped that long once the updater
+    ' starts, so that its download ends only after them.
+    Private Function RunUpdater(status As String, seconds As Integer, Optional holdSeconds As Integer = 0) As Process
         For Each file In Directory.GetFiles(Here, "*.dll").Concat(Directory.GetFiles(Here, "CTsystemUpdate.exe*"))
             IO.File.Copy(file, Path.Combine(Folder, Path.GetFileName(file)))
         Next
@@ -73,7 +74,12 @@ Public Class UpdaterTests
             .UseShellExecute = False, .RedirectStandardOutput = True})
         Try
             server.StandardOutput.ReadLine()
+            If holdSeconds > 0 Then Process.Start("kill", "-STOP " & server.Id).WaitForExit()
             Dim updater As Process = Process.Start(New ProcessStartInfo("mono", $"""{Folder}/CTsystemUpdate.exe""") With {.UseShellExecute = False})
+            If holdSeconds > 0 Then
+                Threading.Thread.Sleep(holdSeconds * 1000)
+                Process.Start("kill", "-CONT " & server.Id).WaitForExit()
+            End If
             updater.WaitForExit(seconds * 1000)
             Return updater
         Finally
@@ -91,6 +97,17 @@ Public Class UpdaterTests
         Assert.Equal("1", Status())
         WaitFor(Function() File.Exists(Path.Combine(Folder, "iStrategy.log")), 10)
         Assert.StartsWith("iStrategy started", File.ReadAllText(Path.Combine(Folder, "iStrategy.log")))
+    End Sub
+
+    <Fact>
+    Public Sub AppStartsOnlyOnceItsSlowDownloadHasEnded()
+        ' 15 s: longer than the 25 ticks of half a second that the circle takes to fill.
+        Dim updater As Process = RunUpdater("G", 60, 15)
+
+        Assert.True(updater.HasExited)
+        Assert.Equal(File.ReadAllBytes(Stand_in_iStrategy), File.ReadAllBytes(Path.Combine(Folder, "iStrategy.exe")))
+        WaitFor(Function() File.Exists(Path.Combine(Folder, "iStrategy.log")), 10)
+        Assert.True(File.Exists(Path.Combine(Folder, "iStrategy.log")))
     End Sub
 
     <Fact>
@@ -113,6 +130,14 @@ Public Class UpdaterTests
                 Assert.Equal(i <= 3, button.Visible)
                 If i <= 3 Then Assert.Equal(notes(i - 1), button.Text)
             Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FailedDownloadKeepsTheBackup()
+        ' The test host has no get_last_app setting, so the download fails.
+        Using form As CTUpdate = ShownUpdater()
+            Assert.True(File.Exists(Path.Combine(Folder, "CTBackup", "iStrategy.exe")))
         End Using
     End Sub
 
