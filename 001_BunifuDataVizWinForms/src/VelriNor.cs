@@ -171,7 +171,7 @@ namespace Bunifu.DataViz.WinForms
                 // Runs after the title and data are inserted. Their own quotes were escaped by
                 // toJSON_Text, so only the quotes of the script itself become double quotes.
                 js = js.Replace("'", "\"");
-                string html = Properties.Resources.bunifujs.ToString().Replace("{chart}", js);
+                string html = Properties.Resources.bunifujs.Replace("{chart}", js);
                 html = html.Replace("{bg}", colorToHex(BackColor));
                 html = html.Replace("{h}", Height.ToString());
                 html = html.Replace("{colorset}", getColorSet());
@@ -187,11 +187,11 @@ namespace Bunifu.DataViz.WinForms
             return "";
         }
 
-        Color _linecolr = Color.LightGray;
+        Color _AxisLineColor = Color.LightGray;
         /// <summary>
         /// Also applies only from the next Render.
         /// </summary>
-        public Color AxisLineColor { get { return _linecolr; } set { _linecolr = value; } }
+        public Color AxisLineColor { get { return _AxisLineColor; } set { _AxisLineColor = value; } }
         /// <summary>
         /// Re-renders with the data from the last successful Render. Before the first Render that
         /// data is null, so the call does nothing, and inside the designer it is skipped.
