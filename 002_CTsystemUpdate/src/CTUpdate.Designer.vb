@@ -159,7 +159,7 @@ Partial Class CTUpdate
         Me.BunifuImageButton_Logo.TabIndex = 34
         Me.BunifuImageButton_Logo.ToolTipText = ""
         Me.BunifuImageButton_Logo.WaitOnLoad = False
-        Me.BunifuImageButton_Logo.ImageMargin = CType(20, Integer)
+        Me.BunifuImageButton_Logo.ImageMargin = 20
         Me.BunifuImageButton_Logo.ZoomSpeed = 10
         '
         'Button_10

@@ -3,23 +3,23 @@ Imports System.Net
 
 Public Class CTUpdate
 
-    Dim Getbyte As Long = 0
-    Dim Nowbyte As Long = 0
+    Dim ExpectedBytes As Long = 0
+    Dim DownloadedBytes As Long = 0
     Dim CheckStatus As String = Application.StartupPath & "\UpdateControl.txt"
     Dim Dir As String = Application.StartupPath
 
     Private Sub CTUpdate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         '檢查狀態
-        Dim ReadUpLading As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
-        If ReadUpLading <> "G" Then
+        Dim UpdateStatus As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
+        If UpdateStatus <> "G" Then
             End
         End If
 
         '取得檔案長度
         If My.Computer.FileSystem.FileExists(Dir & "\CTBackup\iStrategy.exe") Then
-            Getbyte = FileLen(Dir & "\CTBackup\iStrategy.exe")
+            ExpectedBytes = FileLen(Dir & "\CTBackup\iStrategy.exe")
         Else
-            Getbyte = 40000
+            ExpectedBytes = 40000
         End If
 
         '開始背景
@@ -36,8 +36,8 @@ Public Class CTUpdate
     Dim version() As String '儲存版本資訊
     Private Sub CTUpdate_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         On Error Resume Next
-        Dim StudyThings As String = Dir & "\iStrategyVersion.txt"
-        versionbody = Split(My.Computer.FileSystem.ReadAllText(StudyThings), vbCrLf)
+        Dim VersionFile As String = Dir & "\iStrategyVersion.txt"
+        versionbody = Split(My.Computer.FileSystem.ReadAllText(VersionFile), vbCrLf)
         If Button_head.Text = "V" Then
             Button_head.Text = versionbody(0)
         End If
@@ -80,20 +80,20 @@ Public Class CTUpdate
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         On Error Resume Next
-        Dim BodyPositionSize As Int16 = 0
-        Nowbyte = FileLen(Dir & "\iStrategy.exe") '已下載的長度
+        Dim DownloadPercent As Int16 = 0
+        DownloadedBytes = FileLen(Dir & "\iStrategy.exe") '已下載的長度
 
-        BodyPositionSize = Format((Nowbyte / Getbyte * 100), 0)
-        If BodyPositionSize > 100 Then
+        DownloadPercent = Format((DownloadedBytes / ExpectedBytes * 100), 0)
+        If DownloadPercent > 100 Then
             CircleProgressbar1.Value = 100
         Else
-            If CircleProgressbar1.Value = BodyPositionSize Then
+            If CircleProgressbar1.Value = DownloadPercent Then
             Else
-                CircleProgressbar1.Value = BodyPositionSize
+                CircleProgressbar1.Value = DownloadPercent
             End If
         End If
-        Dim ReadUpLading As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
-        If ReadUpLading = "1" Then '下載結束後才啟動
+        Dim UpdateStatus As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
+        If UpdateStatus = "1" Then '下載結束後才啟動
             Timer1.Stop()
             Process.Start(Dir & "\iStrategy.exe")
             Me.Close()
@@ -102,23 +102,22 @@ Public Class CTUpdate
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         On Error Resume Next
         '引入核查碼
-        Dim ReadUpLading As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
-        If ReadUpLading <> "G" Then
+        Dim UpdateStatus As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
+        If UpdateStatus <> "G" Then
             End
         End If
 
         '檢查資料庫連結
         Dim CT_App_Path As String = Application.StartupPath & "\CTsystemUpPath.txt"
-        Dim ssqlapp As String = System.Configuration.ConfigurationManager.AppSettings("get_last_app")
+        Dim LastAppServiceUrl As String = System.Configuration.ConfigurationManager.AppSettings("get_last_app")
         Dim wcApp = New WebClient()
-        wcApp.DownloadFile(ssqlapp, CT_App_Path)
+        wcApp.DownloadFile(LastAppServiceUrl, CT_App_Path)
         Dim CT_App As String = My.Computer.FileSystem.ReadAllText(CT_App_Path)
 
         '取得連結後將資料下載
-        Dim Dopload_to_url = CT_App
-        Dim Doplaod_to_file = Dir & "\iStrategy.exe"
+        Dim Download_to_file = Dir & "\iStrategy.exe"
         Dim wc = New WebClient()
-        wc.DownloadFile(Dopload_to_url, Doplaod_to_file)
+        wc.DownloadFile(CT_App, Download_to_file)
 
         '如果有備份欄位的話將其刪除（下載失敗時保留）
         If Err.Number = 0 AndAlso My.Computer.FileSystem.FileExists(Dir & "\CTBackup\iStrategy.exe") Then
@@ -132,8 +131,8 @@ Public Class CTUpdate
     End Sub
 
     Sub CheckUpdating()
-        Dim ReadUpLading As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
-        If ReadUpLading = "1" Then
+        Dim UpdateStatus As String = My.Computer.FileSystem.ReadAllText(CheckStatus)
+        If UpdateStatus = "1" Then
             Timer1.Stop()
             Process.Start(Dir & "\iStrategy.exe")
             Me.Close()
