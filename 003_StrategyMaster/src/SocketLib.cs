@@ -45,8 +45,8 @@ namespace StrategyMaster {
         public static object BytesToStructCLR(byte[] bytes) {
             try {
                 BinaryFormatter serializer = new BinaryFormatter { Binder = new StructBinder() };
-                MemoryStream sczz = new MemoryStream(bytes);
-                return serializer.Deserialize(sczz);
+                MemoryStream stream = new MemoryStream(bytes);
+                return serializer.Deserialize(stream);
             } catch (Exception) {
                 return null;
             }
@@ -55,16 +55,13 @@ namespace StrategyMaster {
         public static byte[] StructToBytesCLR(object s) {
             int size = Marshal.SizeOf(s);
             Console.WriteLine(size);
-            IntPtr buffer = Marshal.AllocHGlobal(size);
             try {
                 BinaryFormatter serializer = new BinaryFormatter();
-                MemoryStream czsz = new MemoryStream();
-                serializer.Serialize(czsz, s);
-                return czsz.ToArray();
+                MemoryStream stream = new MemoryStream();
+                serializer.Serialize(stream, s);
+                return stream.ToArray();
             } catch (Exception) {
                 return null;
-            } finally {
-                Marshal.FreeHGlobal(buffer);
             }
 
         }
